@@ -8,6 +8,8 @@ Public Enum ConnectionType
     Oracle
     Access
     Fehler
+    MSSQL = SQL
+    Azure_SQL = SQL
 
 End Enum
 
@@ -16,6 +18,8 @@ Public Enum State
     Progress
     OK
     [Error]
+    Problem = [Error]
+    Info
 End Enum
 
 Public Enum Bytes

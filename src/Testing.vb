@@ -135,7 +135,7 @@ Public Class Testing
 
           If myConnectionType = ConnectionType.SQL Then
             ' Only SQL connections are pinged, by server name. Other types keep False and 0.
-            Dim ping As SQLPerformanceResult = Network.PingResult(CType(testDB.DataBase, TORTERIO.XMLStructure.TORTERIOSqlServerDS).ServerName, 500)
+            Dim ping As SQLPerformanceResult = Network.PingResult(CType(testDB.DataBase, ISH.XMLStructure.ISHSqlServerDS).ServerName, 500)
             If Not ping Is Nothing Then
               dPing = ping.TimeDiffSec
               bPing = ping.Success
@@ -265,11 +265,11 @@ Public Class Testing
 
 #Region "not needed yet"
 
-  Protected Shared Sub KBTestToRow(ByRef row As DataRow, kb As Integer, ds As TORTERIO.XMLStructure.TORTERIODataSource, Optional runs As Integer = 5, Optional kbPerSec As Boolean = False)
+  Protected Shared Sub KBTestToRow(ByRef row As DataRow, kb As Integer, ds As ISH.XMLStructure.ISHDataSource, Optional runs As Integer = 5, Optional kbPerSec As Boolean = False)
     Dim returnValue As Double = 0D
     Dim bytes As Integer = kb * 1024
     For i As Integer = 1 To runs
-      Dim tmp As SQLPerformanceResult = DBLayer.RunByteQuery(kb, ds)
+      Dim tmp As SQLPerformanceResult = DBLayer.RunByteQuery(bytes, ds)
       If Not tmp Is Nothing Then
         returnValue += tmp.TimeDiffSec
       End If

@@ -267,10 +267,10 @@ Public Class ucMain
                 Dim pathDBs As String = IO.Path.Combine(Path, "DBs.xls")
                 Dim pathFiles As String = IO.Path.Combine(Path, "Files.xls")
                 Dim SendList As New List(Of String)({ZipPath})
+                ExportReport(rvUrls.LocalReport, pathUrls)
+                ExportReport(rvDBs.LocalReport, pathDBs)
+                ExportReport(rvDaten.LocalReport, pathFiles)
                 If IO.File.Exists(pathUrls) AndAlso IO.File.Exists(pathDBs) AndAlso IO.File.Exists(pathFiles) Then
-                    ExportReport(rvUrls.LocalReport, pathUrls)
-                    ExportReport(rvDBs.LocalReport, pathDBs)
-                    ExportReport(rvDaten.LocalReport, pathFiles)
                     IO.File.Delete(ZipPath)
                     ToZip(Path, ZipPath)
                     ' Only the zip is sent; the Results folder is deleted after zipping.
@@ -285,6 +285,30 @@ Public Class ucMain
         Catch ex As Exception
             MsgBox("Fehler beim Senden der Ergebnisse!" & vbNewLine & ex.ToString, MsgBoxStyle.Exclamation, "Senden")
         End Try
+    End Sub
+    ''' <summary>
+    ''' Packs every file of the folder into a new zip file.
+    ''' </summary>
+    Private Sub ToZip(ByVal folder As String, ByVal zipFile As String)
+        IO.Compression.ZipFile.CreateFromDirectory(folder, zipFile)
+    End Sub
+
+    ''' <summary>
+    ''' Sends one mail with the files attached to the ReportMail setting; server and sender come
+    ''' from the mailSettings of the config file.
+    ''' </summary>
+    Private Sub SendReportMail(ByVal files As List(Of String))
+        Dim smtpSettings = CType(Configuration.ConfigurationManager.GetSection("system.net/mailSettings/smtp"), Net.Configuration.SmtpSection)
+        Using mail As New Net.Mail.MailMessage(smtpSettings.From, My.Settings.ReportMail)
+            mail.Subject = "Analyse " & My.Computer.Name & " " & Now.ToString
+            mail.Body = "Die Ergebnisse der Analyse liegen bei."
+            For Each file As String In files
+                mail.Attachments.Add(New Net.Mail.Attachment(file))
+            Next
+            Using client As New Net.Mail.SmtpClient
+                client.Send(mail)
+            End Using
+        End Using
     End Sub
     ''' <summary>
     ''' Called only from Load, so changing AbfrageVisible after the control has loaded leaves the
