@@ -247,7 +247,10 @@ Public Class Testing
   End Sub
 
   Public Shared Sub AddValueToRow(ByRef row As DataRow, colName As String, value As Object, colType As Type, Optional defaultValue As Object = Nothing)
-    If Not row Is Nothing AndAlso Not row.Table Is Nothing Then
+    ' A call with Nothing as the fourth argument lands here; it takes the type from the value as
+    ' the overload above does.
+    If colType Is Nothing AndAlso Not value Is Nothing Then colType = value.GetType
+    If Not row Is Nothing AndAlso Not row.Table Is Nothing AndAlso Not colType Is Nothing Then
       ' The column type comes from the first value written, and later values must convert to it.
       ' defaultValue applies only when the column is created here.
       If Not row.Table.Columns.Contains(colName) Then
