@@ -306,6 +306,9 @@ Public Class ucMain
                 mail.Attachments.Add(New Net.Mail.Attachment(file))
             Next
             Using client As New Net.Mail.SmtpClient
+                ' Mono reads only the network part of the section by itself.
+                client.DeliveryMethod = smtpSettings.DeliveryMethod
+                client.PickupDirectoryLocation = smtpSettings.SpecifiedPickupDirectory.PickupDirectoryLocation
                 client.Send(mail)
             End Using
         End Using

@@ -16,6 +16,7 @@ Public Class RunFixture
     Private ReadOnly m_Listener As New HttpListener
 
     Public Sub New()
+        TestSettings.Apply()
         Directory.CreateDirectory(Path.Combine(Folder, "Ordner", "Unterordner"))
         File.WriteAllText(Path.Combine(Folder, "Ordner", "a.txt"), "a")
         File.WriteAllText(Path.Combine(Folder, "Ordner", "b.txt"), "b")
@@ -148,5 +149,32 @@ Public Class RunTests
                                                                                  End Function).ToArray
                                End Function)
         Assert.Equal(New Integer() {CType(m_Run.Shown("rFiles"), DataTable).Rows.Count, 1, 2}, counts)
+    End Sub
+
+    ''' <summary>
+    ''' Job 6: the hidden send button exports the three reports, zips them and mails the zip.
+    ''' </summary>
+    <Fact>
+    Public Sub SendReportsMailsTheZippedReports()
+        Dim pickup As String = "/tmp/AnalyseToolMail"
+        If Directory.Exists(pickup) Then Directory.Delete(pickup, True)
+        Directory.CreateDirectory(pickup)
+        Dim zipPath As String = Path.Combine(Directory.GetCurrentDirectory, "Results.zip")
+        Ui.BeginInvoke(Sub()
+                           Dim button = Ui.Find(Of ToolStrip)(m_Run.Form, "ToolStrip1").Items("tsbSendReports")
+                           button.Visible = True
+                           button.PerformClick()
+                       End Sub)
+        Ui.WaitFor(Function() Directory.GetFiles(pickup).Any OrElse Ui.MessageBoxShown, 30)
+        Assert.Empty(Ui.CloseMessageBoxes)
+        Using zip = Compression.ZipFile.OpenRead(zipPath)
+            Assert.Equal({"DBs.xls", "Files.xls", "URLs.xls"}, zip.Entries.Select(Function(e) e.Name).OrderBy(Function(n) n))
+            Using reader As New StreamReader(zip.GetEntry("URLs.xls").Open)
+                Assert.Equal(3, reader.ReadToEnd.Trim.Split(vbLf).Length)
+            End Using
+        End Using
+        Dim mail As String = File.ReadAllText(Directory.GetFiles(pickup).Single)
+        Assert.Contains("support@localhost", mail)
+        Assert.Contains("Results.zip", mail)
     End Sub
 End Class

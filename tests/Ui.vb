@@ -72,12 +72,16 @@ Friend Module Ui
                       End Function)
     End Function
 
+    Public Function MessageBoxShown() As Boolean
+        Return Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType.Name = "MessageBoxForm")
+    End Function
+
     ''' <summary>
     ''' Waits for the first message box and closes it.
     ''' </summary>
     Public Function WaitForMessageBox(Optional seconds As Integer = 30) As String
         Dim texts As List(Of String) = Nothing
-        WaitFor(Function() Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType.Name = "MessageBoxForm"), seconds)
+        WaitFor(AddressOf MessageBoxShown, seconds)
         texts = CloseMessageBoxes()
         Return String.Join(vbLf, texts)
     End Function
