@@ -66,6 +66,10 @@ Namespace ISH
         End Sub
 
         Protected Overrides Sub OnTextChanged(e As EventArgs)
+            If m_ShowsHint AndAlso Me.Text <> m_Filtertext Then
+                m_ShowsHint = False
+                Me.ForeColor = SystemColors.WindowText
+            End If
             MyBase.OnTextChanged(e)
             m_Timer.Stop()
             If Not m_ShowsHint Then m_Timer.Start()
