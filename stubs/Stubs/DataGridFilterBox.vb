@@ -83,7 +83,7 @@ Namespace ISH
         ''' <summary>
         ''' Setzt den Zeilenfilter der gebundenen Tabelle; ein leerer Text zeigt wieder alle Zeilen.
         ''' </summary>
-        Public Sub ApplyFilter()
+        Private Sub ApplyFilter()
             If Datagrid Is Nothing Then Return
             Dim view As DataView = Nothing
             If TypeOf Datagrid.DataSource Is DataTable Then

@@ -4,20 +4,13 @@
 Namespace FastColoredTextBoxNS
 
     Public Enum Language
-        Custom
-        CSharp
-        VB
-        HTML
         SQL
-        PHP
-        JS
     End Enum
 
     ''' <summary>
-    ''' Eine Stelle im Text: Zeile und Zeichen, beide ab 0.
+    ''' Eine Stelle im Text: die Zeile ab 0.
     ''' </summary>
     Public Structure Place
-        Public iChar As Integer
         Public iLine As Integer
     End Structure
 
@@ -75,7 +68,6 @@ Namespace FastColoredTextBoxNS
             Dim before As String = Me.Text.Substring(0, Math.Min(position, Me.Text.Length))
             Dim result As New Place
             result.iLine = before.Count(Function(c) c = vbLf)
-            result.iChar = before.Length - (before.LastIndexOf(vbLf) + 1)
             Return result
         End Function
     End Class
