@@ -64,6 +64,17 @@ Namespace FastColoredTextBoxNS
             End Get
         End Property
 
+        ''' <summary>
+        ''' Die Eingabetaste setzt CR LF wie der Editor unter Windows; die Textbox unter Mono setzt nur LF.
+        ''' </summary>
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+            If keyData = Keys.Enter Then
+                Me.SelectedText = vbCrLf
+                Return True
+            End If
+            Return MyBase.ProcessCmdKey(msg, keyData)
+        End Function
+
         Private Function PlaceOf(position As Integer) As Place
             Dim before As String = Me.Text.Substring(0, Math.Min(position, Me.Text.Length))
             Dim result As New Place
