@@ -11,7 +11,6 @@ Friend Module TestSettings
         AnalyseTool.My.Settings.Db = "analyse"
         AnalyseTool.My.Settings.user = "analyse"
         AnalyseTool.My.Settings.pw = "analyse"
-        AnalyseTool.My.Settings.ReportMail = "support@localhost"
         AnalyseTool.DBLayer.SetDataSource()
         m_Applied = True
     End Sub

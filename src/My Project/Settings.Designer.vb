@@ -128,7 +128,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("support@localhost")>  _
         Public Property ReportMail() As String
             Get
                 Return CType(Me("ReportMail"),String)
