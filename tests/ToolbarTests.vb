@@ -19,7 +19,7 @@ Public Class ToolbarTests
 
     ''' <summary>
     ''' Job 7: the options dialog shows the settings, tests the entered connection, saves on OK and
-    ''' points the query tab at the new database; Abbrechen saves nothing.
+    ''' points the query tab at the new database, keeping the settings it does not show; Abbrechen saves nothing.
     ''' </summary>
     <Fact>
     Public Sub OptionsTestSaveAndCancel()
@@ -47,6 +47,8 @@ Public Class ToolbarTests
             Assert.Equal(DialogResult.OK, result)
             Assert.Equal("analyse2", Ui.Invoke(Function() AnalyseTool.My.Settings.Db))
             Assert.Equal("analyse2", AnalyseTool.DBLayer.RunQuery("select database()").QueryResult.Rows(0)(0))
+            Ui.Invoke(Sub() AnalyseTool.My.Settings.Reload())
+            Assert.Equal({"analyse2", "support@localhost"}, Ui.Invoke(Function() {AnalyseTool.My.Settings.Db, AnalyseTool.My.Settings.ReportMail}))
 
             dialog = Ui.Invoke(Function() New AnalyseTool.fOptions)
             result = DialogResult.Abort
