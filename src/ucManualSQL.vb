@@ -75,16 +75,15 @@ Public Class ucManualSQL
 
             For Each curStatement In tbSQL.Lines
                 If selStartY < selEndY Then
-                    ' The empty check must come first so the character indexing is never reached
-                    ' on an empty line. TrimStart removes every leading dash, so "---x" becomes
-                    ' "x".
-                    If curStatement <> String.Empty AndAlso i >= selStartY AndAlso i <= selEndY AndAlso curStatement(0) = "-" AndAlso curStatement(1) = "-" Then
+                    ' StartsWith also holds for lines shorter than two characters, such as "-".
+                    ' TrimStart removes every leading dash, so "---x" becomes "x".
+                    If curStatement <> String.Empty AndAlso i >= selStartY AndAlso i <= selEndY AndAlso curStatement.StartsWith("--") Then
                         returnValue += curStatement.ToString.TrimStart("-") & vbCrLf
                     Else
                         returnValue += curStatement & vbCrLf
                     End If
                 Else
-                    If curStatement <> String.Empty AndAlso i >= selEndY AndAlso i <= selStartY AndAlso curStatement(0) = "-" AndAlso curStatement(1) = "-" Then
+                    If curStatement <> String.Empty AndAlso i >= selEndY AndAlso i <= selStartY AndAlso curStatement.StartsWith("--") Then
                         returnValue += curStatement.ToString.TrimStart("-") & vbCrLf
                     Else
                         returnValue += curStatement & vbCrLf
@@ -110,6 +109,13 @@ Public Class ucManualSQL
     ''' </summary>
     Private Sub LoadDGDaten()
         SQLRunning(True)
+        ' The editor is read here on the UI thread; selected text takes precedence over the whole
+        ' editor content.
+        Dim sqlstatement As String = tbSQL.Text
+        If tbSQL.SelectedText <> String.Empty Then
+            sqlstatement = tbSQL.SelectedText
+        End If
+        m_SelectStatement = sqlstatement
         bgwSQL.RunWorkerAsync()
     End Sub
 
@@ -138,8 +144,8 @@ Public Class ucManualSQL
                     m_sqlArt = enum_SQLArt.Executes
                 End If
             Else
-                MeldungAusgabeText("Kein gültiges SQL-Statement", Color.Red)
-                dgStamm.DataSource = Nothing
+                bgwSQL.ReportProgress(30, "Kein gültiges SQL-Statement")
+                bgwSQL.ReportProgress(10, Nothing)
                 Return False
             End If
             Return True
@@ -191,15 +197,14 @@ Public Class ucManualSQL
     End Sub
 
     ''' <summary>
-    ''' Selected text takes precedence over the whole editor content.
+    ''' Runs the statement that LoadDGDaten took from the editor; the controls are only written
+    ''' through ReportProgress.
     ''' </summary>
     Private Sub bgwSQL_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwSQL.DoWork
         Try
-            Dim sqlstatement As String = tbSQL.Text
-            If tbSQL.SelectedText <> String.Empty Then
-                sqlstatement = tbSQL.SelectedText
-            End If
-            m_SelectStatement = sqlstatement
+            Dim sqlstatement As String = m_SelectStatement
+            ' A run that fails or runs nothing shows -1 s, not the end time of an earlier run.
+            m_EndTime = Nothing
 
             If tbSqlUeberpruefung(sqlstatement) = True Then
                 If m_sqlArt = enum_SQLArt.Select Then
@@ -233,17 +238,20 @@ Public Class ucManualSQL
                                 curStatement += l & vbCrLf
                             End If
                         Next
+                        ' Text after the last GO runs as the final batch; after a closing GO it is
+                        ' empty and is skipped.
+                        If curStatement.Trim <> String.Empty Then
+                            cmd.CommandText = curStatement
+                            bgwSQL.ReportProgress(40, cmd.ExecuteNonQuery & " Zeile(n) betroffen")
+                        End If
                         m_EndTime = Now
-                        ' Text after the last GO runs as the final batch.
-                        cmd.CommandText = curStatement
-                        bgwSQL.ReportProgress(40, cmd.ExecuteNonQuery & " Zeile(n) betroffen")
 
                     End Using
                 End If
             End If
         Catch ex As Exception
             ' No transaction is opened here, so batches that ran before the failure stay applied.
-            dgStamm.DataSource = Nothing
+            bgwSQL.ReportProgress(10, Nothing)
             bgwSQL.ReportProgress(30, "Fehler " & ex.Message)
         End Try
     End Sub

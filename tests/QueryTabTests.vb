@@ -43,30 +43,40 @@ Public Class QueryTabTests
             Assert.Matches("^[0-9.,]+ s$", Ui.Invoke(Function() Ui.Find(Of Label)(form, "lSQLTime").Text))
 
             Dim table As String = "t" & Guid.NewGuid.ToString("N")
-            Run(form, "create table " & table & " (id int)" & vbCrLf & "go" & vbCrLf & "insert into " & table & " values (1), (2)" & vbCrLf & "GO" & vbCrLf & "drop table " & table, True)
+            Run(form, "create table " & table & " (id int)" & vbCrLf & "go" & vbCrLf & "insert into " & table & " values (1), (2)" & vbCrLf & "GO" & vbCrLf & "drop table " & table & vbCrLf & "GO", True)
             Dim lines = Ui.Invoke(Function() Ui.Find(Of TextBox)(form, "tbMeldungen").Lines)
             Assert.Equal({"Beginne Ausführung...", "0 Zeile(n) betroffen", "2 Zeile(n) betroffen", "0 Zeile(n) betroffen"}, lines.Where(Function(l) l <> ""))
+
+            ' Without GO the whole text is the final batch, and its time counts.
+            Run(form, "select sleep(1)", True)
+            Assert.True(CDbl(Ui.Invoke(Function() Ui.Find(Of Label)(form, "lSQLTime").Text).Replace(" s", "")) >= 1)
         Finally
             Ui.Invoke(Sub() form.Close())
         End Try
     End Sub
 
     ''' <summary>
-    ''' An empty text is refused, and a server error shows in red.
+    ''' An empty text is refused, and a server error shows in red with no time; the worker leaves
+    ''' the controls to the UI thread, as a debugger checks.
     ''' </summary>
     <Fact>
     Public Sub EmptyAndBadSqlAreReported()
         Dim form = OpenQueryTab()
+        Control.CheckForIllegalCrossThreadCalls = True
         Try
             Run(form, "")
             Assert.Equal("Kein gültiges SQL-Statement", Ui.Invoke(Function() Message(form).Text))
             Assert.Equal(Color.Red, Ui.Invoke(Function() Message(form).ForeColor))
 
+            Run(form, "select 1")
             Run(form, "select * from gibtesnicht")
             Assert.StartsWith("Fehler ", Ui.Invoke(Function() Message(form).Text))
             Assert.Equal(Color.Red, Ui.Invoke(Function() Message(form).ForeColor))
             Assert.Null(Ui.Invoke(Function() Ui.Find(Of DataGridView)(form, "dgStamm").DataSource))
+            Assert.Equal("-1 s", Ui.Invoke(Function() Ui.Find(Of Label)(form, "lSQLTime").Text))
         Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+            Ui.CloseMessageBoxes()
             Ui.Invoke(Sub() form.Close())
         End Try
     End Sub
