@@ -133,6 +133,9 @@ Public Class ucMain
             Files.AddRange(tbFiles.Lines)
             URLs.Clear()
             URLs.AddRange(tbURLs.Lines)
+            ' Removes the duplicates of the two AddRange calls here on the UI thread; DoWork reads
+            ' the lists as they are.
+            CombineValues()
             SetEnable(False)
             If m_DtFiles IsNot Nothing Then m_DtFiles.Clear()
             If m_DtDBs IsNot Nothing Then m_DtDBs.Clear()
@@ -185,7 +188,9 @@ Public Class ucMain
     ''' Runs on the worker thread; results are only handed to the controls in RunWorkerCompleted.
     ''' </summary>
     Private Sub m_bgwRun_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles m_bgwRun.DoWork
-        m_DtFiles = Testing.TestPaths(Files, False)
+        ' The lists that bRunTest_Click filled are read directly: the Files and URLs getters
+        ' would run CombineValues, which touches the text boxes, on this worker thread.
+        m_DtFiles = Testing.TestPaths(m_Files, False)
         m_bgwRun.ReportProgress(10)
         m_DsDBs = Testing.TestDB(DBs)
         ' m_DtDBs is set only when the result has a "Main" table; otherwise it keeps the previous,
@@ -194,7 +199,7 @@ Public Class ucMain
             m_DtDBs = m_DsDBs.Tables("Main")
         End If
         m_bgwRun.ReportProgress(10)
-        m_DtURLs = Testing.TestUrls(URLs, 500)
+        m_DtURLs = Testing.TestUrls(m_URLs, 500)
         m_bgwRun.ReportProgress(10)
     End Sub
 
@@ -207,6 +212,7 @@ Public Class ucMain
 
     Private Sub m_bgwRun_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles m_bgwRun.RunWorkerCompleted
         SetEnable(True)
+        If e.Error IsNot Nothing Then MsgBox(e.Error.ToString)
 
         mrDBs.Data = m_DsDBs
         rURLs.DataSource = m_DtURLs
@@ -219,11 +225,14 @@ Public Class ucMain
             Dim dbs As New Microsoft.Reporting.WinForms.ReportDataSource("Analyse_DBs", m_DtDBs)
             Dim files As New Microsoft.Reporting.WinForms.ReportDataSource("Analyse_Files", m_DtFiles)
 
+            ' The sources of an earlier run are removed first, so the reports show this run.
             rvUrls.LocalReport.EnableExternalImages = True
+            rvUrls.LocalReport.DataSources.Clear()
             rvUrls.LocalReport.DataSources.Add(urls)
             rvUrls.RefreshReport()
 
             rvDBs.LocalReport.EnableExternalImages = True
+            rvDBs.LocalReport.DataSources.Clear()
             rvDBs.LocalReport.DataSources.Add(dbs)
             ' Every table of the DB result is exposed as "Analyse_DB_" plus its table name; if
             ' m_DsDBs is Nothing this throws and ends up in the MsgBox.
@@ -234,6 +243,7 @@ Public Class ucMain
             rvDBs.RefreshReport()
 
             rvDaten.LocalReport.EnableExternalImages = True
+            rvDaten.LocalReport.DataSources.Clear()
             rvDaten.LocalReport.DataSources.Add(files)
             rvDaten.RefreshReport()
         Catch ex As Exception

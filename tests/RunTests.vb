@@ -12,7 +12,7 @@ Public Class RunFixture
     Public ReadOnly ServedUrl As String
     Public ReadOnly RefusedUrl As String = "http://127.0.0.1:1/"
     Public ReadOnly Form As AnalyseTool.FMain
-    Public ReadOnly MessageBoxes As List(Of String)
+    Public ReadOnly MessageBoxes As New List(Of String)
     Private ReadOnly m_Listener As New HttpListener
 
     Public Sub New()
@@ -47,11 +47,22 @@ Public Class RunFixture
                              Ui.Find(Of TextBox)(f, "tbURLs").Text = ""
                              f.AnalyseTool.URLs = New List(Of String)({ServedUrl, RefusedUrl})
                              Ui.Find(Of TextBox)(f, "tbFiles").Lines = {Path.Combine(Folder, "Ordner") & "\", Path.Combine(Folder, "einzeln.txt"), Path.Combine(Folder, "fehlt.txt")}
-                             Ui.Find(Of Button)(f, "bRunTest").PerformClick()
                              Return f
                          End Function)
+        Start()
+    End Sub
+
+    ''' <summary>
+    ''' Clicks Start on the tab Auswahl and waits until the run is over; its message boxes are kept.
+    ''' </summary>
+    Public Sub Start()
+        Ui.Invoke(Sub()
+                      Dim tabs = Ui.Find(Of TabControl)(Form, "tcMain")
+                      tabs.SelectedTab = tabs.TabPages("tpMain")
+                      Ui.Find(Of Button)(Form, "bRunTest").PerformClick()
+                  End Sub)
         Ui.WaitFor(Function() Ui.Find(Of Button)(Form, "bRunTest").Enabled, 120)
-        MessageBoxes = Ui.CloseMessageBoxes
+        MessageBoxes.AddRange(Ui.CloseMessageBoxes)
     End Sub
 
     ''' <summary>
@@ -138,17 +149,20 @@ Public Class RunTests
     End Sub
 
     ''' <summary>
-    ''' Job 5: the three report tabs show the results through their report definitions.
+    ''' Job 5: the three report tabs show the results through their report definitions, after a
+    ''' second run those of that run.
     ''' </summary>
     <Fact>
     Public Sub ReportTabsShowTheResults()
-        Dim counts = Ui.Invoke(Function()
-                                   Return {"rvDaten", "rvDBs", "rvUrls"}.Select(Function(name)
-                                                                                     Dim grid = m_Run.Form.Controls.Find(name, True).First.Controls.OfType(Of DataGridView).First
-                                                                                     Return CType(grid.DataSource, DataTable).Rows.Count
-                                                                                 End Function).ToArray
-                               End Function)
-        Assert.Equal(New Integer() {CType(m_Run.Shown("rFiles"), DataTable).Rows.Count, 1, 2}, counts)
+        Dim counts = Function() Ui.Invoke(Function()
+                                              Return {"rvDaten", "rvDBs", "rvUrls"}.Select(Function(name)
+                                                                                                Dim grid = m_Run.Form.Controls.Find(name, True).First.Controls.OfType(Of DataGridView).First
+                                                                                                Return CType(grid.DataSource, DataTable).Rows.Count
+                                                                                            End Function).ToArray
+                                          End Function)
+        Assert.Equal(New Integer() {CType(m_Run.Shown("rFiles"), DataTable).Rows.Count, 1, 2}, counts())
+        m_Run.Start()
+        Assert.Equal(New Integer() {CType(m_Run.Shown("rFiles"), DataTable).Rows.Count, 1, 2}, counts())
     End Sub
 
     ''' <summary>

@@ -46,7 +46,7 @@ Namespace Microsoft.Reporting.WinForms
             Dim dataSet As XmlElement = CType(definition.SelectSingleNode("//r:DataSets/r:DataSet", ns), XmlElement)
             If dataSet Is Nothing Then Throw New InvalidOperationException("Die Berichtsdefinition hat kein Dataset.")
             Dim name As String = dataSet.GetAttribute("Name")
-            Dim source As ReportDataSource = DataSources.LastOrDefault(Function(s) s.Name = name)
+            Dim source As ReportDataSource = DataSources.FirstOrDefault(Function(s) s.Name = name)
             If source Is Nothing OrElse source.Value Is Nothing Then
                 Throw New InvalidOperationException("Für das Dataset '" & name & "' wurde keine Datenquelle angegeben.")
             End If
