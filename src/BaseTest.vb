@@ -79,7 +79,8 @@ Public Class DBStatement
                 ' Only the longest wait per waiting task survives (row_num = 1), so each task adds
                 ' at most one wait row to the grid.
                 sql &= vbCrLf & ") w ON (t.task_address = w.waiting_task_address) AND w.row_num = 1"
-                sql &= vbCrLf & "LEFT OUTER JOIN sys.dm_exec_requests r2 ON (r.spid = r2.blocking_session_id)"
+                ' One row per blocking session, however many requests it blocks.
+                sql &= vbCrLf & "LEFT OUTER JOIN (SELECT blocking_session_id, MIN(session_id) AS session_id FROM sys.dm_exec_requests GROUP BY blocking_session_id) r2 ON (r.spid = r2.blocking_session_id)"
                 ' Sessions of these two logins are hidden from the result.
                 sql &= vbCrLf & "WHERE s.login_name not in ('sa','NT AUTHORITY\SYSTEM')  -- no sys internal"
                 ' Because r is outer-joined, sessions with no sysprocesses row have a NULL dbid,
@@ -220,13 +221,13 @@ Public Class DBStatement
                 sql &= "declare @tblname varchar(1000)" & vbCrLf
                 sql &= "declare @fulltblname varchar(1000)" & vbCrLf
                 sql &= "select @fulltblname=schema_name(schema_id)+'.'+name,@tblname=name from #tbllist" & vbCrLf
-                ' Each pass measures one table and deletes it by name from #tbllist, so the loop
-                ' ends when the list is empty; the SELECT that assigns the variables keeps one
-                ' row's values when several rows match.
+                ' Each pass measures one table and deletes it by schema and name from #tbllist,
+                ' so the loop ends when the list is empty; the SELECT that assigns the variables
+                ' keeps one row's values when several rows match.
                 sql &= "while exists(select name from #tbllist)" & vbCrLf
                 sql &= "begin" & vbCrLf
                 sql &= "    insert into #spaceused exec sp_spaceused @fulltblname" & vbCrLf
-                sql &= "    delete from #tbllist where name = @tblname" & vbCrLf
+                sql &= "    delete from #tbllist where schema_name(schema_id)+'.'+name = @fulltblname" & vbCrLf
                 sql &= "    select @fulltblname=schema_name(schema_id)+'.'+name,@tblname=name from #tbllist" & vbCrLf
                 sql &= StrDup(7, vbTab) & "End" & vbCrLf
                 ' reserved comes back as text such as '1024 KB'; the part before the space is
