@@ -13,6 +13,10 @@ Public Class TaskViewModel
     Private m_PerformanceResult As SQLPerformanceResult
     Private m_Text As String
     ''' <summary>
+    ''' Each task gets its own Guid when it is constructed.
+    ''' </summary>
+    Private m_Key As Guid = Guid.NewGuid
+    ''' <summary>
     ''' These display values are left out of binary serialization; their properties also carry
     ''' XmlIgnore, so the XML export omits them.
     ''' </summary>
@@ -82,6 +86,8 @@ Public Class TaskViewModel
             End Select
             Dim Stream As New MemoryStream()
             img.Save(Stream, ImageFormat.Png)
+            ' Every read gets a new bitmap from the resources, so it is released once saved.
+            img.Dispose()
             ' Rewinding is needed because Save leaves the position at the end, and BitmapImage
             ' reads from the current position.
             Stream.Position = 0
@@ -99,7 +105,7 @@ Public Class TaskViewModel
 
     Public ReadOnly Property Key As Guid
         Get
-            Return Guid.NewGuid
+            Return m_Key
         End Get
     End Property
 

@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' The rules of Testing, the file and folder rows and SQLPerformanceResult.
+''' The rules of Testing, the file and folder rows, SQLPerformanceResult and the key of a task.
 ''' </summary>
 Public Class TestingTests
     Inherits AnalyseTool.Testing
@@ -144,5 +144,14 @@ Public Class TestingTests
         result.Exception = New InvalidOperationException("kaputt")
         Assert.Equal(AnalyseTool.State.Problem, result.State)
         Assert.Contains("kaputt", result.Info)
+    End Sub
+
+    ''' <summary>
+    ''' Job 14, the part that runs without WPF: a task keeps one key, so that it can be found again.
+    ''' </summary>
+    <Fact>
+    Public Sub TaskKeepsItsKey()
+        Dim task As New AnalyseTool.TaskViewModel
+        Assert.Equal(task.Key, task.Key)
     End Sub
 End Class
