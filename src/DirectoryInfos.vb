@@ -221,14 +221,13 @@ Public Class DirectoryInfos
                 Dim row As DataRow = rowarr(0)
 
                 ' An update happens only when the new count is non-zero and different, so a folder
-                ' that has become empty keeps its old count. SubDirs here holds full paths, while
-                ' a new row holds names.
+                ' that has become empty keeps its old count. SubDirs holds names, as in a new row.
                 If SubDirectories.Count > 0 AndAlso SubDirectories.Count <> row("SubFoldersCount") Then
                     'subdirs have changed
                     Testing.AddValueToRow(row, "SubFoldersCount", SubDirectories.Count, Nothing)
                     Dim subdirs As String = ""
                     For Each subDir In SubDirectories
-                        subdirs = subdirs & subDir.FullName & " *,* "
+                        subdirs = subdirs & subDir.Name & " *,* "
                         subDir.ToDataTable(table)
                     Next
                     subdirs = subdirs.TrimEnd(" *,* ".ToCharArray)

@@ -23,7 +23,10 @@ Public Class MultiResult
 
     Private Sub ShowResult()
         Try
-            Me.flpResult.Controls.Clear()
+            ' Disposing a Result also removes it from the panel, so its handles are released.
+            Do While Me.flpResult.Controls.Count > 0
+                Me.flpResult.Controls(0).Dispose()
+            Loop
             Me.flpResult.FlowDirection = FlowDirection.TopDown
             If Me.m_Data IsNot Nothing Then
                 ' One Result control per table, in table order; a null DataSet leaves the panel

@@ -31,15 +31,15 @@ Public MustInherit Class DBLayer
 
     ''' <summary>
     ''' This tests a separate data source built from the given values and leaves the shared
-    ''' DataSource unchanged. Errors raised by Dispose are swallowed so they cannot replace the test
-    ''' result.
+    ''' DataSource unchanged; it is disposed whether the test succeeds or fails. Errors raised by
+    ''' Dispose are swallowed so they cannot replace the test result.
     ''' </summary>
     Public Shared Function TestConnection(ByVal server As String, ByVal db As String, ByVal user As String, ByVal pw As String) As TestSQLResult
         Dim ds As ISH.XMLStructure.ISHDataSource = New ISH.XMLStructure.ISHSqlServerDS(server, db, user, pw)
         Dim result As TestSQLResult = TestConnection(ds)
 
         Try
-            If result.Success AndAlso ds IsNot Nothing Then ds.Dispose()
+            If ds IsNot Nothing Then ds.Dispose()
         Catch ex As Exception
         End Try
 
@@ -164,8 +164,8 @@ Public MustInherit Class DBLayer
                 ser = ser.Replace("<?xml version=""1.0""?>", "").Replace(" xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xmlns:xsd=""http://www.w3.org/2001/XMLSchema""", "")
                 text &= ser & vbCrLf
             Next
-            text &= "</PerformanceTest>"
         End If
+        text &= "</PerformanceTest>"
 
         IO.File.WriteAllText(path, text)
     End Sub
@@ -229,6 +229,8 @@ Public MustInherit Class DBLayer
                 If con IsNot Nothing Then
                     con.Open()
                     If con.State = ConnectionState.Open Then result = ConnectionType.Oracle
+                    ' Only the type is wanted here, so the connection is closed again.
+                    con.Close()
                 End If
             Catch ex As Exception
                 Debug.WriteLine(ex)

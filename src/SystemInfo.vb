@@ -104,6 +104,8 @@ Public Class SystemInfo
   Public Function Authentication(SQL As String) As String
     Dim benutzerOK As Boolean = False
     Try
+      ' The searcher of the previous call is released before it is replaced.
+      If ObjectSearcher IsNot Nothing Then ObjectSearcher.Dispose()
       ObjectSearcher = New ManagementObjectSearcher("Select * From " & SQL)
       ' Connect only proves the WMI scope is reachable. The searcher stays in ObjectSearcher, so
       ' each caller must call Get() before the next Authentication call replaces it.

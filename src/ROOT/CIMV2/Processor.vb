@@ -1205,6 +1205,8 @@ Public Class Processor
 			' Each element is converted one by one, so the result has the same length as the WMI
 			' array.
 			Dim arrEnumVals As System.Array = CType(curObj("PowerManagementCapabilities"),System.Array)
+			' WMI leaves the array out for many processors; that gives an empty result too.
+			If (arrEnumVals Is Nothing) Then Return New PowerManagementCapabilitiesValues() {}
 			' An upper bound of Length - 1 gives exactly Length elements. For an empty WMI array
 			' this is -1, which gives an empty result.
 			Dim arrRetVals(arrEnumVals.Length - 1) As PowerManagementCapabilitiesValues
@@ -1847,7 +1849,7 @@ Public Class Processor
 		' 72000000000 ticks give 120.
 		Dim UTCOffset As Long = CLng((tickOffset.Ticks / 600000000))
 		tempString = dmtf.Substring(22, 3)
-		If (Not (tempString = "******")) Then
+		If (Not (tempString = "***")) Then
 			' The sign at position 21 is included, so a suffix of "-300" parses to -300 and "+060"
 			' parses to 60.
 			tempString = dmtf.Substring(21, 4)
@@ -2290,7 +2292,7 @@ Public Class Processor
 			' objects copied in first are then replaced in place by wrappers.
 			privColObj.CopyTo(array, index)
 			Dim nCtr As Integer
-			For nCtr = 0 To array.Length - 1
+			For nCtr = index To index + privColObj.Count - 1
 				array.SetValue(New Processor(CType(array.GetValue(nCtr),System.Management.ManagementObject)), nCtr)
 			Next
 		End Sub
