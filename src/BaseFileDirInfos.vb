@@ -21,7 +21,7 @@ Public MustInherit Class BaseFileDirInfos
     Public Property Group As String
     Public Property Owner As String
     Public Property AuditRules As AuthorizationRuleCollection
-    Public Property AccesRules As AuthorizationRuleCollection
+    Public Property AccessRules As AuthorizationRuleCollection
     Protected m_IsParent As Boolean
 
     Protected MustOverride Sub GetInfo()

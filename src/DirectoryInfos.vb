@@ -122,7 +122,7 @@ Public Class DirectoryInfos
 
 
                             Try
-                                Me.AccesRules = sec.GetAccessRules(True, True, GetType(System.Security.Principal.NTAccount))
+                                Me.AccessRules = sec.GetAccessRules(True, True, GetType(System.Security.Principal.NTAccount))
                             Catch ex As Exception
 
                             End Try

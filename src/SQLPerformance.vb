@@ -134,8 +134,8 @@ Public MustInherit Class DBLayer
     End Function
 
     Public Shared Function SerializeToString(ByVal serObject As Object) As String
-        Dim reader As IO.MemoryStream = Serialize(serObject)
-        If reader IsNot Nothing Then Return System.Text.Encoding.UTF8.GetString(reader.ToArray)
+        Dim stream As IO.MemoryStream = Serialize(serObject)
+        If stream IsNot Nothing Then Return System.Text.Encoding.UTF8.GetString(stream.ToArray)
         Return ""
     End Function
 

@@ -26,7 +26,7 @@ Public Class SystemInfo
   Private ObjectSearcher As ManagementObjectSearcher
 
   Public Sub New()
-    GeAlltInfo()
+    GetAllInfo()
   End Sub
 
   Private Sub GetVariableInfo()
@@ -43,7 +43,7 @@ Public Class SystemInfo
   ''' <remarks>
   ''' Geraetenamen, CPU, GPU, ByteAmount, OS 
   ''' </remarks>
-  Private Sub GeAlltInfo()
+  Private Sub GetAllInfo()
     ' An exception in this single Try stops all later steps. Those properties keep their
     ' previous values or stay Nothing.
     Try
@@ -98,7 +98,7 @@ Public Class SystemInfo
   End Sub
 
   Public Sub RefreshAll()
-    GeAlltInfo()
+    GetAllInfo()
   End Sub
 
   Public Function Authentication(SQL As String) As String

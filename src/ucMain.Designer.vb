@@ -44,9 +44,9 @@ Partial Class ucMain
         Me.mrDBs = New MultiResult()
         Me.tpURLS = New System.Windows.Forms.TabPage()
         Me.rURLs = New Result()
-        Me.tbRDaten = New System.Windows.Forms.TabPage()
+        Me.tpRDaten = New System.Windows.Forms.TabPage()
         Me.rvDaten = New Microsoft.Reporting.WinForms.ReportViewer()
-        Me.tbRDBs = New System.Windows.Forms.TabPage()
+        Me.tpRDBs = New System.Windows.Forms.TabPage()
         Me.rvDBs = New Microsoft.Reporting.WinForms.ReportViewer()
         Me.tpRURLs = New System.Windows.Forms.TabPage()
         Me.rvUrls = New Microsoft.Reporting.WinForms.ReportViewer()
@@ -65,8 +65,8 @@ Partial Class ucMain
         Me.tpFiles.SuspendLayout()
         Me.tpDBs.SuspendLayout()
         Me.tpURLS.SuspendLayout()
-        Me.tbRDaten.SuspendLayout()
-        Me.tbRDBs.SuspendLayout()
+        Me.tpRDaten.SuspendLayout()
+        Me.tpRDBs.SuspendLayout()
         Me.tpRURLs.SuspendLayout()
         Me.tpRandomQuery.SuspendLayout()
         Me.tpTaskManager.SuspendLayout()
@@ -230,8 +230,8 @@ Partial Class ucMain
         Me.TabControl1.Controls.Add(Me.tpFiles)
         Me.TabControl1.Controls.Add(Me.tpDBs)
         Me.TabControl1.Controls.Add(Me.tpURLS)
-        Me.TabControl1.Controls.Add(Me.tbRDaten)
-        Me.TabControl1.Controls.Add(Me.tbRDBs)
+        Me.TabControl1.Controls.Add(Me.tpRDaten)
+        Me.TabControl1.Controls.Add(Me.tpRDBs)
         Me.TabControl1.Controls.Add(Me.tpRURLs)
         Me.TabControl1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TabControl1.Location = New System.Drawing.Point(0, 0)
@@ -300,15 +300,15 @@ Partial Class ucMain
         Me.rURLs.Size = New System.Drawing.Size(178, 42)
         Me.rURLs.TabIndex = 0
         '
-        'tbRDaten
+        'tpRDaten
         '
-        Me.tbRDaten.Controls.Add(Me.rvDaten)
-        Me.tbRDaten.Location = New System.Drawing.Point(4, 22)
-        Me.tbRDaten.Name = "tbRDaten"
-        Me.tbRDaten.Size = New System.Drawing.Size(184, 48)
-        Me.tbRDaten.TabIndex = 4
-        Me.tbRDaten.Text = "Daten Report"
-        Me.tbRDaten.UseVisualStyleBackColor = True
+        Me.tpRDaten.Controls.Add(Me.rvDaten)
+        Me.tpRDaten.Location = New System.Drawing.Point(4, 22)
+        Me.tpRDaten.Name = "tpRDaten"
+        Me.tpRDaten.Size = New System.Drawing.Size(184, 48)
+        Me.tpRDaten.TabIndex = 4
+        Me.tpRDaten.Text = "Daten Report"
+        Me.tpRDaten.UseVisualStyleBackColor = True
         '
         'rvDaten
         '
@@ -319,15 +319,15 @@ Partial Class ucMain
         Me.rvDaten.Size = New System.Drawing.Size(184, 48)
         Me.rvDaten.TabIndex = 0
         '
-        'tbRDBs
+        'tpRDBs
         '
-        Me.tbRDBs.Controls.Add(Me.rvDBs)
-        Me.tbRDBs.Location = New System.Drawing.Point(4, 22)
-        Me.tbRDBs.Name = "tbRDBs"
-        Me.tbRDBs.Size = New System.Drawing.Size(184, 48)
-        Me.tbRDBs.TabIndex = 5
-        Me.tbRDBs.Text = "DB Report"
-        Me.tbRDBs.UseVisualStyleBackColor = True
+        Me.tpRDBs.Controls.Add(Me.rvDBs)
+        Me.tpRDBs.Location = New System.Drawing.Point(4, 22)
+        Me.tpRDBs.Name = "tpRDBs"
+        Me.tpRDBs.Size = New System.Drawing.Size(184, 48)
+        Me.tpRDBs.TabIndex = 5
+        Me.tpRDBs.Text = "DB Report"
+        Me.tpRDBs.UseVisualStyleBackColor = True
         '
         'rvDBs
         '
@@ -421,8 +421,8 @@ Partial Class ucMain
         Me.tpFiles.ResumeLayout(False)
         Me.tpDBs.ResumeLayout(False)
         Me.tpURLS.ResumeLayout(False)
-        Me.tbRDaten.ResumeLayout(False)
-        Me.tbRDBs.ResumeLayout(False)
+        Me.tpRDaten.ResumeLayout(False)
+        Me.tpRDBs.ResumeLayout(False)
         Me.tpRURLs.ResumeLayout(False)
         Me.tpRandomQuery.ResumeLayout(False)
         Me.tpTaskManager.ResumeLayout(False)
@@ -454,8 +454,8 @@ Partial Class ucMain
     Friend WithEvents rURLs As Result
     Friend WithEvents tpRURLs As System.Windows.Forms.TabPage
     Friend WithEvents rvUrls As Microsoft.Reporting.WinForms.ReportViewer
-    Friend WithEvents tbRDaten As System.Windows.Forms.TabPage
-    Friend WithEvents tbRDBs As System.Windows.Forms.TabPage
+    Friend WithEvents tpRDaten As System.Windows.Forms.TabPage
+    Friend WithEvents tpRDBs As System.Windows.Forms.TabPage
     Friend WithEvents rvDaten As Microsoft.Reporting.WinForms.ReportViewer
     Friend WithEvents rvDBs As Microsoft.Reporting.WinForms.ReportViewer
     Friend WithEvents tsbSendReports As System.Windows.Forms.ToolStripButton

@@ -72,11 +72,11 @@ Public Class ucMain
     ''' Inputs stay locked while the worker runs; RunWorkerCompleted unlocks them, and that event
     ''' also fires when DoWork throws.
     ''' </summary>
-    Private Sub SetEnable(ByVal enbale As Boolean)
-        bRunTest.Enabled = enbale
-        gbDBs.Enabled = enbale
-        gbFiles.Enabled = enbale
-        gbURLs.Enabled = enbale
+    Private Sub SetEnable(ByVal enable As Boolean)
+        bRunTest.Enabled = enable
+        gbDBs.Enabled = enable
+        gbFiles.Enabled = enable
+        gbURLs.Enabled = enable
     End Sub
     Private Sub CheckConnection()
         If DBLayer.DataSource Is Nothing Then

@@ -33,8 +33,8 @@ Public Class ucManualSQL
     Private Sub cmdKommentar_Click(sender As System.Object, e As System.EventArgs) Handles cmdKommentar.Click
         Try
             Dim selStart = tbSQL.SelectionStart
-            Dim selStartY = tbSQL.Selection.End.iLine
-            Dim selEndY = tbSQL.Selection.Start.iLine
+            Dim selStartY = tbSQL.Selection.Start.iLine
+            Dim selEndY = tbSQL.Selection.End.iLine
             Dim count = tbSQL.LinesCount
             Dim i = 0
             Dim returnValue = ""
@@ -132,12 +132,12 @@ Public Class ucManualSQL
     ''' Returns False and clears the grid only for an empty string; whitespace-only text passes.
     ''' Also fixes m_sqlArt from the radio buttons.
     ''' </summary>
-    Private Function tbSqlUeberpruefung(SqlSatement As String) As Boolean
+    Private Function tbSqlUeberpruefung(SqlStatement As String) As Boolean
         Try
-            Dim sql As String = SqlSatement.ToLower
+            Dim sql As String = SqlStatement.ToLower
             sql = sql.TrimStart(" ")
 
-            If SqlSatement <> String.Empty Then
+            If SqlStatement <> String.Empty Then
                 If radSelect.Checked = True Then
                     m_sqlArt = enum_SQLArt.Select
                 ElseIf radExecutes.Checked = True Then
