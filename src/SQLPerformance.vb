@@ -75,13 +75,12 @@ Public MustInherit Class DBLayer
         Try
             If ds Is Nothing Then ds = DataSource
 
-            Dim params As List(Of Data.Common.DbParameter) = New List(Of System.Data.Common.DbParameter)({
-                                                                                                          ds.GetNewParameter("@size", Math.CreateBytes(bytes))})
+            Dim params() As Data.Common.DbParameter = {ds.GetNewParameter("@size", Math.CreateBytes(bytes))}
 
             result.StartTime = Now
             ' A SQLTimeOut setting that is not numeric throws here. That error is recorded as the
             ' result's exception.
-            result.QueryResult = ds.RunQueryTimeOut("select @size as [Daten]", Convert.ToInt32(My.Settings.SQLTimeOut), params.ToArray)
+            result.QueryResult = ds.RunQueryTimeOut("select @size as [Daten]", Convert.ToInt32(My.Settings.SQLTimeOut), params)
             result.EndTime = Now
             If result.QueryResult IsNot Nothing Then
                 If result.QueryResult.Rows.Count > 0 Then

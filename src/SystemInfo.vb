@@ -101,7 +101,7 @@ Public Class SystemInfo
     GetAllInfo()
   End Sub
 
-  Public Function Authentication(SQL As String) As String
+  Public Function Authentication(SQL As String) As Boolean
     Dim benutzerOK As Boolean = False
     Try
       ' The searcher of the previous call is released before it is replaced.

@@ -94,8 +94,6 @@ Public Class Testing
 
 #End Region
 
-#Region "complated"
-
   Protected Shared Sub TestURL(url As String, ByRef row As DataRow, Optional timeOut As Integer = 500)
     Dim performance As SQLPerformanceResult = Network.PingResult(url, timeOut)
     Dim bSuccess As Boolean = False
@@ -264,10 +262,6 @@ Public Class Testing
     End If
   End Sub
 
-#End Region
-
-#Region "not needed yet"
-
   Protected Shared Sub KBTestToRow(ByRef row As DataRow, kb As Integer, ds As ISH.XMLStructure.ISHDataSource, Optional runs As Integer = 5, Optional kbPerSec As Boolean = False)
     Dim returnValue As Double = 0D
     Dim bytes As Integer = kb * 1024
@@ -289,8 +283,6 @@ Public Class Testing
       AddValueToRow(row, "KB/s", result)
     End If
   End Sub
-
-#End Region
 
 #End Region
 

@@ -35,7 +35,6 @@ Public Class ucManualSQL
             Dim selStart = tbSQL.SelectionStart
             Dim selStartY = tbSQL.Selection.Start.iLine
             Dim selEndY = tbSQL.Selection.End.iLine
-            Dim count = tbSQL.LinesCount
             Dim i = 0
             Dim returnValue = ""
 
@@ -69,7 +68,6 @@ Public Class ucManualSQL
             Dim selStart = tbSQL.SelectionStart
             Dim selStartY = tbSQL.Selection.Start.iLine
             Dim selEndY = tbSQL.Selection.End.iLine
-            Dim count = tbSQL.LinesCount
             Dim i = 0
             Dim returnValue = ""
 
@@ -78,13 +76,13 @@ Public Class ucManualSQL
                     ' StartsWith also holds for lines shorter than two characters, such as "-".
                     ' TrimStart removes every leading dash, so "---x" becomes "x".
                     If curStatement <> String.Empty AndAlso i >= selStartY AndAlso i <= selEndY AndAlso curStatement.StartsWith("--") Then
-                        returnValue += curStatement.ToString.TrimStart("-") & vbCrLf
+                        returnValue += curStatement.TrimStart("-") & vbCrLf
                     Else
                         returnValue += curStatement & vbCrLf
                     End If
                 Else
                     If curStatement <> String.Empty AndAlso i >= selEndY AndAlso i <= selStartY AndAlso curStatement.StartsWith("--") Then
-                        returnValue += curStatement.ToString.TrimStart("-") & vbCrLf
+                        returnValue += curStatement.TrimStart("-") & vbCrLf
                     Else
                         returnValue += curStatement & vbCrLf
                     End If
@@ -134,9 +132,6 @@ Public Class ucManualSQL
     ''' </summary>
     Private Function tbSqlUeberpruefung(SqlStatement As String) As Boolean
         Try
-            Dim sql As String = SqlStatement.ToLower
-            sql = sql.TrimStart(" ")
-
             If SqlStatement <> String.Empty Then
                 If radSelect.Checked = True Then
                     m_sqlArt = enum_SQLArt.Select

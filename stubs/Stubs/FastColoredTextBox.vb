@@ -46,12 +46,6 @@ Namespace FastColoredTextBoxNS
         Public Property RightBracket As Char
         Public Property SelectionColor As Color
 
-        Public ReadOnly Property LinesCount As Integer
-            Get
-                Return Me.Lines.Length
-            End Get
-        End Property
-
         ''' <summary>
         ''' Start ist der Anfang, End das Ende der Auswahl (ohne Auswahl beide die Schreibmarke).
         ''' </summary>
