@@ -29,6 +29,21 @@ Public MustInherit Class BaseFileDirInfos
     Public MustOverride Sub ToDataTable(ByRef table As DataTable)
 
     ''' <summary>
+    ''' Writes the columns that file and folder rows share, in this order, so both kinds of row
+    ''' fill the same columns.
+    ''' </summary>
+    Protected Sub AddBaseValuesToRow(row As DataRow)
+        Testing.AddValueToRow(row, "FullName", FullName, Nothing)
+        Testing.AddValueToRow(row, "Name", Name, Nothing)
+        Testing.AddValueToRow(row, "Exists", Exists, Nothing)
+        Testing.AddValueToRow(row, "CreationTime", CreationTime, Nothing)
+        Testing.AddValueToRow(row, "LastAccessTime", LastAccessTime, Nothing)
+        Testing.AddValueToRow(row, "LastWriteTime", LastWriteTime, Nothing)
+        Testing.AddValueToRow(row, "Extension", Extension, Nothing)
+        Testing.AddValueToRow(row, "Attributes", Attributes.ToString, Nothing)
+    End Sub
+
+    ''' <summary>
     ''' Name is never set here. If the file does not exist, only FullName and Exists are filled.
     ''' </summary>
     Protected Sub GetBaseFileInfo(fileInfo As IO.FileInfo)

@@ -169,14 +169,7 @@ Public Class DirectoryInfos
             If rowarr Is Nothing OrElse rowarr.Count = 0 Then
 
                 Dim row As DataRow = table.NewRow
-                Testing.AddValueToRow(row, "FullName", FullName, Nothing)
-                Testing.AddValueToRow(row, "Name", Name, Nothing)
-                Testing.AddValueToRow(row, "Exists", Exists, Nothing)
-                Testing.AddValueToRow(row, "CreationTime", CreationTime, Nothing)
-                Testing.AddValueToRow(row, "LastAccessTime", LastAccessTime, Nothing)
-                Testing.AddValueToRow(row, "LastWriteTime", LastWriteTime, Nothing)
-                Testing.AddValueToRow(row, "Extension", Extension, Nothing)
-                Testing.AddValueToRow(row, "Attributes", Attributes.ToString, Nothing)
+                AddBaseValuesToRow(row)
                 ' For a parent, or a folder whose contents were not listed, both counts are 0.
                 Testing.AddValueToRow(row, "SubFoldersCount", SubDirectories.Count, Nothing)
                 Testing.AddValueToRow(row, "SubFilesCount", SubFiles.Count, Nothing)

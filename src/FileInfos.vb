@@ -53,14 +53,7 @@ Public Class FileInfos
             End If
 
             Dim row As DataRow = table.NewRow
-            Testing.AddValueToRow(row, "FullName", FullName)
-            Testing.AddValueToRow(row, "Name", Name)
-            Testing.AddValueToRow(row, "Exists", Exists)
-            Testing.AddValueToRow(row, "CreationTime", CreationTime)
-            Testing.AddValueToRow(row, "LastAccessTime", LastAccessTime)
-            Testing.AddValueToRow(row, "LastWriteTime", LastWriteTime)
-            Testing.AddValueToRow(row, "Extension", Extension)
-            Testing.AddValueToRow(row, "Attributes", Attributes.ToString)
+            AddBaseValuesToRow(row)
             table.Rows.Add(row)
 
             If Me.ParentFolder IsNot Nothing Then
