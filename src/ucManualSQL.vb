@@ -73,7 +73,7 @@ Public Class ucManualSQL
 
             For Each curStatement In tbSQL.Lines
                 If selStartY < selEndY Then
-                    ' StartsWith also holds for lines shorter than two characters, such as "-".
+                    ' StartsWith is safe on lines shorter than two characters, such as "-".
                     ' TrimStart removes every leading dash, so "---x" becomes "x".
                     If curStatement <> String.Empty AndAlso i >= selStartY AndAlso i <= selEndY AndAlso curStatement.StartsWith("--") Then
                         returnValue += curStatement.TrimStart("-") & vbCrLf
